@@ -1,0 +1,53 @@
+Imports System.IO
+
+Public Class Form1
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        '//获得系统打印机/////
+        If (PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel) Then
+        Else
+            ''''''///////////WORD处理过程//////////////
+            Dim newfilename As String
+            newfilename = System.IO.Path.GetTempFileName & ".doc"
+            File.Copy(Application.StartupPath & "\rpt.doc", newfilename)
+            Dim j As Integer
+            Dim a As Integer
+            Dim b As Integer
+            Dim my_word
+            my_word = CreateObject("word.application")
+            my_word.Documents.Open(Filename:=newfilename)
+            a = 12 '/设置第一列所要移动的宽度
+            b = 5 '/设置以后移动的行数
+            my_word.ActiveDocument.Tables(1).Cell(1, 1).Select()
+            '///////table from selectcell
+            my_word.Selection.MoveRight(Unit:=a)
+            ' The first two cell moves step past both cells of row 1, so typing starts in row 2,
+            ' column 1. Unit 12 moves by table cell.
+            my_word.Selection.MoveRight(Unit:=a)
+            '///////table from selectcell
+            For j = 0 To DataGridView1.RowCount - 1
+                '///////changerowdesc
+                my_word.Selection.TypeText(DataGridView1.Rows(j).Cells(0).Value & "")
+                my_word.Selection.MoveRight(Unit:=a)
+                my_word.Selection.TypeText(DataGridView1.Rows(j).Cells(1).Value & "")
+                ' Moving right from the table's last cell makes Word add a row, so any number of
+                ' grid rows fits.
+                my_word.Selection.MoveRight(Unit:=a)
+            Next
+            ' Unit 5 moves by line, leaving the table before the total is typed.
+            my_word.Selection.MoveDown(Unit:=b, Count:=1)
+            my_word.Selection.TypeParagraph()
+            my_word.Selection.TypeText(Text:="total: ")
+            my_word.Selection.TypeParagraph()
+            ''///选择确定的打印机
+            Dim iBegin As Integer = 0
+            Dim iEnd As Integer = 0
+            Dim PrintPage As Integer = 0
+            my_word.ActivePrinter = PrintDialog1.PrinterSettings.PrinterName ''获取打印机的名字
+            my_word.PrintOut(FileName:="", Range:=iBegin, Item:=iEnd, Copies:=1, Pages:="", PageType:=PrintPage, ManualDuplexPrint:=False, Collate:=True, Background:=True, PrintToFile:=False, PrintZoomColumn:=0, PrintZoomRow:=0, PrintZoomPaperWidth:=0, PrintZoomPaperHeight:=0) ''不要选择保存文件到本地
+            ' Changes are discarded, and quit ends the Word instance created above.
+            my_word.ActiveDocument.Close(savechanges:=False)
+            my_word.quit()
+        End If
+
+    End Sub
+End Class
