@@ -44,4 +44,13 @@ Namespace My
             End Get
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
+    Friend Module MySettingsProperty
+        Friend ReadOnly Property Settings() As Global.WindowsApplication120.My.MySettings
+            Get
+                Return Global.WindowsApplication120.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace
