@@ -16,6 +16,7 @@ Public Class Document
                 If depth = skipped Then skipped = 0
                 depth -= 1
             ElseIf skipped > 0 Then
+                ' Inside a group that holds no text of the document, such as the font table.
             ElseIf token.Groups(4).Value = "*" OrElse {"fonttbl", "colortbl", "stylesheet", "info"}.Contains(control) Then
                 skipped = depth
             ElseIf token.Groups(1).Success Then
