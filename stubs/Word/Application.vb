@@ -9,25 +9,41 @@ Public Class Application
     Public ReadOnly Property Documents As New Documents(Me)
     Public ReadOnly Property Selection As New Selection
 
+    ' A job printed in the background waits here until the caller's message loop runs again.
+    Private Pending As String = ""
+
     ' Prints the printer's name, then each table row with its cells separated by tabs, then the paragraphs.
-    ' Of the other arguments, none changes what a plain-text printer puts out.
+    ' With Background set, PrintOut returns at once and the job prints once the caller's message loop runs
+    ' again, unless Quit has cancelled it by then, as Word does. Of the other arguments, none changes what
+    ' a plain-text printer puts out.
     Public Sub PrintOut(FileName As String, Range As Integer, Item As Integer, Copies As Integer, Pages As String,
                         PageType As Integer, ManualDuplexPrint As Boolean, Collate As Boolean, Background As Boolean,
                         PrintToFile As Boolean, PrintZoomColumn As Integer, PrintZoomRow As Integer,
                         PrintZoomPaperWidth As Integer, PrintZoomPaperHeight As Integer)
+        Dim job As New StringWriter
         For copy = 1 To Copies
-            Console.WriteLine(ActivePrinter)
+            job.WriteLine(ActivePrinter)
             For Each row In ActiveDocument.Rows
-                Console.WriteLine(String.Join(vbTab, row))
+                job.WriteLine(String.Join(vbTab, row))
             Next
             For Each paragraph In ActiveDocument.Paragraphs
-                Console.WriteLine(paragraph)
+                job.WriteLine(paragraph)
             Next
         Next
+        If Not Background Then
+            Console.Write(job)
+            Return
+        End If
+        Pending &= job.ToString()
+        SynchronizationContext.Current.Post(Sub()
+                                                Console.Write(Pending)
+                                                Pending = ""
+                                            End Sub, Nothing)
     End Sub
 
-    ' Word's process would end here; the stand-in holds nothing to free.
+    ' Word's process would end here, cancelling a background job that has not printed yet.
     Public Sub Quit()
+        Pending = ""
     End Sub
 End Class
 
