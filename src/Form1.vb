@@ -10,31 +10,30 @@ Public Class Form1
             newfilename = System.IO.Path.GetTempFileName & ".doc"
             File.Copy(Application.StartupPath & "\rpt.doc", newfilename)
             Dim j As Integer
-            Dim a As Integer
-            Dim b As Integer
+            Dim cellUnit As Integer
+            Dim lineUnit As Integer
             Dim my_word
             my_word = CreateObject("word.application")
             my_word.Documents.Open(Filename:=newfilename)
-            a = 12 '/设置第一列所要移动的宽度
-            b = 5 '/设置以后移动的行数
+            cellUnit = 12 '/设置第一列所要移动的宽度
+            lineUnit = 5 '/设置以后移动的行数
             my_word.ActiveDocument.Tables(1).Cell(1, 1).Select()
             '///////table from selectcell
-            my_word.Selection.MoveRight(Unit:=a)
-            ' The first two cell moves step past both cells of row 1, so typing starts in row 2,
-            ' column 1. Unit 12 moves by table cell.
-            my_word.Selection.MoveRight(Unit:=a)
+            my_word.Selection.MoveRight(Unit:=cellUnit)
+            ' The first two cell moves step past both cells of row 1, so typing starts in row 2, column 1.
+            my_word.Selection.MoveRight(Unit:=cellUnit)
             '///////table from selectcell
             For j = 0 To DataGridView1.RowCount - 1
                 '///////changerowdesc
                 my_word.Selection.TypeText(DataGridView1.Rows(j).Cells(0).Value & "")
-                my_word.Selection.MoveRight(Unit:=a)
+                my_word.Selection.MoveRight(Unit:=cellUnit)
                 my_word.Selection.TypeText(DataGridView1.Rows(j).Cells(1).Value & "")
                 ' Moving right from the table's last cell makes Word add a row, so any number of
                 ' grid rows fits.
-                my_word.Selection.MoveRight(Unit:=a)
+                my_word.Selection.MoveRight(Unit:=cellUnit)
             Next
-            ' Unit 5 moves by line, leaving the table before the total is typed.
-            my_word.Selection.MoveDown(Unit:=b, Count:=1)
+            ' Moving down a line leaves the table before the total is typed.
+            my_word.Selection.MoveDown(Unit:=lineUnit, Count:=1)
             my_word.Selection.TypeParagraph()
             my_word.Selection.TypeText(Text:="total: ")
             my_word.Selection.TypeParagraph()
