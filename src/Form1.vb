@@ -38,11 +38,8 @@ Public Class Form1
             my_word.Selection.TypeText(Text:="total: ")
             my_word.Selection.TypeParagraph()
             ''///选择确定的打印机
-            Dim iBegin As Integer = 0
-            Dim iEnd As Integer = 0
-            Dim PrintPage As Integer = 0
             my_word.ActivePrinter = PrintDialog1.PrinterSettings.PrinterName ''获取打印机的名字
-            my_word.PrintOut(FileName:="", Range:=iBegin, Item:=iEnd, Copies:=1, Pages:="", PageType:=PrintPage, ManualDuplexPrint:=False, Collate:=True, Background:=False, PrintToFile:=False, PrintZoomColumn:=0, PrintZoomRow:=0, PrintZoomPaperWidth:=0, PrintZoomPaperHeight:=0) ''不要选择保存文件到本地
+            my_word.PrintOut(FileName:="", Range:=0, Item:=0, Copies:=1, Pages:="", PageType:=0, ManualDuplexPrint:=False, Collate:=True, Background:=False, PrintToFile:=False, PrintZoomColumn:=0, PrintZoomRow:=0, PrintZoomPaperWidth:=0, PrintZoomPaperHeight:=0) ''不要选择保存文件到本地
             ' Changes are discarded, quit ends the Word instance created above, and the copy and the empty
             ' file that GetTempFileName made are deleted.
             my_word.ActiveDocument.Close(savechanges:=False)
